@@ -145,7 +145,7 @@ Public Class frmMain
                 If strFileZero = "1" Then
                     intRtn = Put_OutFile(strCommandLine.Trim())
                 Else
-                    intRtn = Put_OutFile(strOutData(0))
+                    intRtn = Put_OutFile(strOutData(1))
                 End If
             End If
         Else
