@@ -67,10 +67,14 @@ Public Class FormTests
         f.txtP12File.Text = "/tmp/client.p12"
         f.txtP12Pass.Text = "p12secret"
         f.cmdSave.PerformClick()
+        f = New frmOption_ORCA_API
+        f.Show()
+        f.txtHost.Text = "weborca2.example"
+        f.cmdSave.PerformClick()
         strORCA_HOST = "" : strORCA_PORT = "" : strORCA_USER = "" : strORCA_PASSWD = "" : strP12FileName = "" : strP12Password = ""
         Get_Sys_ORCAAPI()
         Get_Sys_ORCAAPI_Cloud()
-        Assert.Equal({"weborca.example", "8443", "ormaster", "secret", "/tmp/client.p12", "p12secret"}, {strORCA_HOST, strORCA_PORT, strORCA_USER, strORCA_PASSWD, strP12FileName, strP12Password})
+        Assert.Equal({"weborca2.example", "8443", "ormaster", "secret", "/tmp/client.p12", "p12secret"}, {strORCA_HOST, strORCA_PORT, strORCA_USER, strORCA_PASSWD, strP12FileName, strP12Password})
     End Sub
 
     <Fact>
