@@ -16,7 +16,10 @@ Module basORCA_API7_Sys
         Return Get_AppPath2() & "\" & Get_AppExeName2() & ".ini"
     End Function
 
-    Private Function Get_IniValue(strSection As String, strKey As String, strDefault As String) As String
+    ''' <summary>
+    ''' INI の [strSection] strKey の値。なければ strDefault。
+    ''' </summary>
+    Public Function Get_IniValue(strSection As String, strKey As String, strDefault As String) As String
         Dim objSB As New System.Text.StringBuilder()
         objSB.Capacity = 256
         GetPrivateProfileString(strSection, strKey, strDefault, objSB, objSB.Capacity, Get_IniFileName())

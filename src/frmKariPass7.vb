@@ -5,17 +5,15 @@ Public Class frmKariPass7
     ''' 残りがない（または記録された日付が読めない、未来の日付）ときは試用できない。
     ''' </summary>
     Private Sub frmKariPass7_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim objSB As New System.Text.StringBuilder(256)
-        Dim strIniFile As String = Get_IniFileName()
+        Dim strFirst As String = Get_IniValue("KariPass", "FirstDate", "")
         Dim dtFirst As Date
         Dim intNokori As Integer = 0
 
-        GetPrivateProfileString("KariPass", "FirstDate", "", objSB, objSB.Capacity, strIniFile)
-        If objSB.Length = 0 Then
-            objSB.Append(Today.ToString("yyyyMMdd", Globalization.CultureInfo.InvariantCulture))
-            WritePrivateProfileString("KariPass", "FirstDate", objSB.ToString(), strIniFile)
+        If strFirst.Length = 0 Then
+            strFirst = Today.ToString("yyyyMMdd", Globalization.CultureInfo.InvariantCulture)
+            WritePrivateProfileString("KariPass", "FirstDate", strFirst, Get_IniFileName())
         End If
-        If Date.TryParseExact(objSB.ToString(), "yyyyMMdd", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, dtFirst) AndAlso dtFirst <= Today Then
+        If Date.TryParseExact(strFirst, "yyyyMMdd", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, dtFirst) AndAlso dtFirst <= Today Then
             intNokori = intFreeDay - (Today - dtFirst).Days
         End If
 
