@@ -11,15 +11,20 @@ Public Class SslStreamCreator7
 
     ''' <summary>
     ''' The port is fixed at 443. RemoteHost is also the name checked against the certificate.
-    ''' Passing True means closing the SslStream leaves the network stream open.
+    ''' Closing the SslStream also closes the connection; a failed connect or handshake closes it.
     ''' </summary>
     Public Function CreateStream(ByVal RemoteHost As String) As SslStream
         Dim tcpClient As TcpClient = New TcpClient()
-        tcpClient.Connect(RemoteHost, 443)
-        Dim cb As RemoteCertificateValidationCallback = AddressOf Me.ConnectionRemoteCertificateValidationCallback
-        Dim sslStream As SslStream = New SslStream(tcpClient.GetStream(), True, cb)
-        sslStream.AuthenticateAsClient(RemoteHost)
-        Return sslStream
+        Try
+            tcpClient.Connect(RemoteHost, 443)
+            Dim cb As RemoteCertificateValidationCallback = AddressOf Me.ConnectionRemoteCertificateValidationCallback
+            Dim sslStream As SslStream = New SslStream(tcpClient.GetStream(), False, cb)
+            sslStream.AuthenticateAsClient(RemoteHost)
+            Return sslStream
+        Catch
+            tcpClient.Close()
+            Throw
+        End Try
     End Function
 
     ''' <summary>

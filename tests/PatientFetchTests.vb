@@ -56,9 +56,13 @@ Public Class PatientFetchTests
     Public Sub SslStreamCreatorAcceptsOnlyThroughItsHandler()
         Dim objCreator As New SslStreamCreator7
         Assert.ThrowsAny(Of Exception)(Function() objCreator.CreateStream("localhost"))
+        ' 断られた接続も、閉じた接続も、ソケットを開いたまま残さない。
+        Dim intOpenFiles As Integer = Directory.GetFileSystemEntries("/proc/self/fd").Length
+        Assert.ThrowsAny(Of Exception)(Function() objCreator.CreateStream("localhost"))
         AddHandler objCreator.RemoteCertificationValidation, Sub(s, e) e.IsAccept = (e.SslPolicyErrors = Net.Security.SslPolicyErrors.None)
         Using objStream As Net.Security.SslStream = objCreator.CreateStream("localhost")
             Assert.True(objStream.IsAuthenticated)
         End Using
+        Assert.Equal(intOpenFiles, Directory.GetFileSystemEntries("/proc/self/fd").Length)
     End Sub
 End Class
