@@ -77,6 +77,8 @@ Module basORCA_API7_Get_PatientInfo2
                 iLogRec = Write_LogData("API_患者情報送信エラー:" & wex.Message, "")
                 ' Callers get an empty string both for a failed request and for no response.
                 strReadData = ""
+            Finally
+                If Not response Is Nothing Then response.Close()
             End Try
         Catch ex As Exception
             MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
