@@ -98,9 +98,6 @@ Module basORCA_API7_Get_PatientInfo2
     Public Function Set_PatientInfo(strWData As String) As Integer
 
         Dim i As Integer = 0
-        Dim iLogRec As Integer = 0
-        Dim strErrorCode As String = ""
-        Dim strWMessage As String = ""
 
         Try
             For i = 1 To 30

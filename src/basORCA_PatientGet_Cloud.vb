@@ -40,9 +40,6 @@ Module basORCA_PatientGet_Cloud
         Dim strOutStr As String = ""
         Dim intIdx As Integer = 0
 
-        Dim b() As Byte
-        Dim strPath As String = ""
-
         Try
 
             strFileName = strwCode + ".txt"
