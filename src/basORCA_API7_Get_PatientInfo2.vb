@@ -36,7 +36,7 @@ Module basORCA_API7_Get_PatientInfo2
             Dim byteData As Byte() = System.Text.Encoding.UTF8.GetBytes(strSendData)
             Dim request As Net.HttpWebRequest = CType(Net.HttpWebRequest.Create(postUrl), Net.HttpWebRequest)
             request.Method = "POST"
-            Dim cert2 As New System.Security.Cryptography.X509Certificates.X509Certificate2()
+            Dim cert2 As System.Security.Cryptography.X509Certificates.X509Certificate2
             ' The .p12 file is read on every call. MachineKeySet with PersistKeySet keeps the
             ' private key in the machine key store.
             cert2 = New System.Security.Cryptography.X509Certificates.X509Certificate2(ReadFileAsBytes(strP12FileName), strP12Password, System.Security.Cryptography.X509Certificates.X509KeyStorageFlags.MachineKeySet Or System.Security.Cryptography.X509Certificates.X509KeyStorageFlags.PersistKeySet)
@@ -67,10 +67,7 @@ Module basORCA_API7_Get_PatientInfo2
                 ' ProtocolError means the server answered with an HTTP error status. Its response
                 ' is closed so the connection is released.
                 If wex.Status = Net.WebExceptionStatus.ProtocolError Then
-                    'レスポンスからエラーを取得
-                    Dim httpWResponse As Net.HttpWebResponse = CType(wex.Response, Net.HttpWebResponse)
-                    Dim iStatusCode As Integer = httpWResponse.StatusCode
-                    httpWResponse.Close()
+                    wex.Response.Close()
                 Else
                     Console.WriteLine(wex.Message)
                 End If
